@@ -1,7 +1,8 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Base of the tests: opens Form1 as the program does, answers the modal dialogs a click opens,
-' and puts back what the tests wrote under HKEY_CURRENT_USER\Software\editNC10 and editNC11.
+' and empties HKEY_CURRENT_USER\Software\editNC10 and editNC11 of their values for each test,
+' then puts back what was there.
 Public MustInherit Class FormTest
     Implements IDisposable
 
@@ -11,10 +12,18 @@ Public MustInherit Class FormTest
 
     Sub New()
         For Each name In KeyNames
-            Dim key = My.Computer.Registry.CurrentUser.OpenSubKey(name)
+            Dim key = My.Computer.Registry.CurrentUser.OpenSubKey(name, True)
             If key Is Nothing Then Continue For
             Saved(name) = key.GetValueNames().ToDictionary(Function(value) value, Function(value) key.GetValue(value))
+            Clear(key)
             key.Close()
+        Next
+    End Sub
+
+    ' Removes the key's values; its subkeys stay.
+    Private Shared Sub Clear(key As Microsoft.Win32.RegistryKey)
+        For Each value In key.GetValueNames()
+            key.DeleteValue(value)
         Next
     End Sub
 
@@ -86,9 +95,12 @@ Public MustInherit Class FormTest
     Public Sub Dispose() Implements IDisposable.Dispose
         If Form IsNot Nothing Then Form.Dispose()
         For Each name In KeyNames
-            My.Computer.Registry.CurrentUser.DeleteSubKeyTree(name, False)
-            If Not Saved.ContainsKey(name) Then Continue For
+            If Not Saved.ContainsKey(name) Then
+                My.Computer.Registry.CurrentUser.DeleteSubKeyTree(name, False)
+                Continue For
+            End If
             Dim key = My.Computer.Registry.CurrentUser.CreateSubKey(name)
+            Clear(key)
             For Each value In Saved(name)
                 key.SetValue(value.Key, value.Value)
             Next
