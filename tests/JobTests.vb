@@ -64,10 +64,9 @@ Public Class JobTests
         Form.Button9.PerformClick()
         Form.Button1.PerformClick()
         Dim waited = Stopwatch.StartNew()
-        While Not IO.File.Exists(recorded) AndAlso waited.Elapsed.TotalSeconds < 30
+        While Not (IO.File.Exists(recorded) AndAlso IO.File.ReadAllLines(recorded).Length = 5) AndAlso waited.Elapsed.TotalSeconds < 30
             Threading.Thread.Sleep(100)
         End While
-        Threading.Thread.Sleep(200)
         Assert.Equal(Form.TextBox8.Text, translator & " " & String.Join(" ", IO.File.ReadAllLines(recorded)))
     End Sub
 
