@@ -270,10 +270,11 @@ Public Class Form1
         If OutputPath <> Nothing Then
             OutputPath = OutputPath & "\"
         End If
-        ' Collapses every doubled backslash, not only the one just added, so a folder typed with a
-        ' trailing "\" still ends with a single separator.
+        ' Collapses every doubled backslash after the first character, not only the one just added,
+        ' so a folder typed with a trailing "\" still ends with a single separator and a network
+        ' share keeps its leading "\\".
         If InStr(OutputPath, "\\") > 0 Then
-            OutputPath = Replace(OutputPath, "\\", "\")
+            OutputPath = Strings.Left(OutputPath, 1) & Replace(OutputPath, "\\", "\", 2)
         End If
         ' The entry has four comma-separated fields: menu text, a quoted command, the menu text
         ' again, and "T". A literal of eight quotes yields three, six yields two and four yields
@@ -299,7 +300,7 @@ Public Class Form1
             OutputPath = OutputPath & "\"
         End If
         If InStr(OutputPath, "\\") > 0 Then
-            OutputPath = Replace(OutputPath, "\\", "\")
+            OutputPath = Strings.Left(OutputPath, 1) & Replace(OutputPath, "\\", "\", 2)
         End If
         ' Same parts as the command inside the registry entry, without the quoting or the menu
         ' fields.

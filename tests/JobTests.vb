@@ -29,6 +29,7 @@ Public Class JobTests
     <InlineData("C:\rpout", "C:\rpout\")>
     <InlineData("C:\rpout\", "C:\rpout\")>
     <InlineData("", "")>
+    <InlineData("\\server\share\out", "\\server\share\out\")>
     Sub RefreshBuildsTheEntryAndTheLaunchString(folder As String, separated As String)
         Type(folder)
         Form.Button8.PerformClick()
