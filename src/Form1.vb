@@ -25,7 +25,7 @@ Public Class Form1
         ApplicationDrive = Path.GetPathRoot(My.Application.Info.DirectoryPath)
         Application = ApplicationDrive & "program files (x86)\re-post\re-post.exe"
         TextBox1.Text = Application
-        Configuration = ApplicationDrive & "program files (x86)\re-post\posts\Re-Post.cfd"
+        Configuration = ApplicationDrive & "program files (x86)\re-post\posts\Re-Post.cfg"
         TextBox2.Text = Configuration
         ' Kept as a literal token in the entry until Button4 replaces it with a chosen file; the
         ' output name token changes only by editing TextBox5.
@@ -57,7 +57,9 @@ Public Class Form1
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim myStream As Stream = Nothing
         Dim openFileDialog1 As New OpenFileDialog()
-        openFileDialog1.InitialDirectory = Application
+        If Application <> Nothing Then
+            openFileDialog1.InitialDirectory = System.IO.Path.GetDirectoryName(Application)
+        End If
         openFileDialog1.Filter = "exe files (*.exe)|*.exe"
         openFileDialog1.FilterIndex = 2
         openFileDialog1.RestoreDirectory = True
@@ -213,6 +215,9 @@ Public Class Form1
         Dim regKeyAppRoot As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("software\editNC10", True)
         ' Confirmation is asked before the value's existence is checked.
         Dim msgboxresults As Int32 = MessageBox.Show("delete registry entry?", "Delete Registry Entry", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
+        If regKeyAppRoot IsNot Nothing Then
+            regKeyAppRoot.Close()
+        End If
         If RadioButton1.Checked = True Then
             regKeyAppRoot = My.Computer.Registry.CurrentUser.OpenSubKey("software\editNC10", True)
             If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName3, Nothing) Is Nothing Then
@@ -319,6 +324,13 @@ Public Class Form1
        End If
     End Sub
     Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged
+        ' Runs when the designer checks editNC11 and on every switch, so the slot's maximum follows
+        ' the version at once.
+        If RadioButton2.Checked = True Then
+            NumericUpDown1.Maximum = 24
+        Else
+            NumericUpDown1.Maximum = 9
+        End If
         Dim KeyName3 = "SendTo" & Trim(Str(NumericUpDown1.Value))
          If RadioButton1.Checked = True Then
             If NumericUpDown1.Value = 0 Then

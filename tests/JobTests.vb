@@ -7,7 +7,7 @@ Public Class JobTests
         Store("editNC11", "SendTo0", "Mill,entry")
         Open()
         Assert.EndsWith("re-post.exe", Form.TextBox1.Text)
-        Assert.EndsWith(".cfd", Form.TextBox2.Text)
+        Assert.EndsWith(".cfg", Form.TextBox2.Text)
         Assert.Equal("&fn", Form.TextBox3.Text)
         Assert.EndsWith("rpout", Form.TextBox4.Text)
         Assert.Equal("%fn%.rp", Form.TextBox5.Text)
