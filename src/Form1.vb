@@ -19,7 +19,7 @@ Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Str gives a leading space for non-negative numbers, which Trim removes: 3 becomes
         ' "SendTo3".
-        Dim KeyName6 = "SendTo" & Trim(Str(NumericUpDown1.Value))
+        Dim KeyName = "SendTo" & Trim(Str(NumericUpDown1.Value))
         ' GetPathRoot keeps the trailing backslash, e.g. "C:\", so the default paths below are
         ' joined without a separator.
         ApplicationDrive = Path.GetPathRoot(My.Application.Info.DirectoryPath)
@@ -40,18 +40,18 @@ Public Class Form1
         If RadioButton1.Checked = True Then
             ' GetValue returns Nothing when the key or value is missing, which leaves the box
             ' empty.
-            TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName6, Nothing)
+            TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName, Nothing)
         Else
-            TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName6, Nothing)
+            TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName, Nothing)
         End If
         TextBox8.Text = Nothing
         ' The menu text defaults to the configuration name without extension, e.g. "mill.cfg"
         ' gives "mill".
         TextBox9.Text = Path.GetFileNameWithoutExtension(Configuration)
         If RadioButton1.Checked = True Then
-            My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName6, Nothing)
+            My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName, Nothing)
         Else
-            My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName6, Nothing)
+            My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName, Nothing)
         End If
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -173,11 +173,11 @@ Public Class Form1
         ' Writes the entry exactly as TextBox7 shows it, whether built by Refresh or typed.
         ' SetValue creates the key if it is missing. The two options below are stored as integers
         ' 1 or 0, for the selected version only.
-        Dim KeyName2 = "SendTo" & Trim(Str(NumericUpDown1.Value))
+        Dim KeyName = "SendTo" & Trim(Str(NumericUpDown1.Value))
         If RadioButton1.Checked = True Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName2, TextBox7.Text)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName, TextBox7.Text)
         Else
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName2, TextBox7.Text)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName, TextBox7.Text)
         End If
         If CheckBox1.Checked = True Then
             If RadioButton1.Checked = True Then
@@ -211,7 +211,7 @@ Public Class Form1
         End If
     End Sub
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
-        Dim KeyName3 = "SendTo" & Trim(Str(NumericUpDown1.Value))
+        Dim KeyName = "SendTo" & Trim(Str(NumericUpDown1.Value))
         Dim regKeyAppRoot As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("software\editNC10", True)
         ' Confirmation is asked before the value's existence is checked.
         Dim msgboxresults As Int32 = MessageBox.Show("delete registry entry?", "Delete Registry Entry", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
@@ -220,13 +220,13 @@ Public Class Form1
         End If
         If RadioButton1.Checked = True Then
             regKeyAppRoot = My.Computer.Registry.CurrentUser.OpenSubKey("software\editNC10", True)
-            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName3, Nothing) Is Nothing Then
+            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName, Nothing) Is Nothing Then
                 MsgBox("SendTo Value does not exist.")
                 msgboxresults = 0
             End If
         Else
             regKeyAppRoot = My.Computer.Registry.CurrentUser.OpenSubKey("software\editNC11", True)
-            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName3, Nothing) Is Nothing Then
+            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName, Nothing) Is Nothing Then
                 MsgBox("SendTo Value does not exist.")
                 msgboxresults = 0
             End If
@@ -235,7 +235,7 @@ Public Class Form1
         ' value is deleted only after OK and only when it exists. That check also keeps
         ' DeleteValue from running when OpenSubKey found no key and returned Nothing.
         If msgboxresults = 1 Then
-            regKeyAppRoot.DeleteValue(KeyName3)
+            regKeyAppRoot.DeleteValue(KeyName)
             TextBox7.Text = ""
         End If
         If regKeyAppRoot IsNot Nothing Then
@@ -314,13 +314,13 @@ Public Class Form1
         Return
     End Sub
    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
-        Dim KeyName3 = "SendTo" & Trim(Str(NumericUpDown1.Value))
+        Dim KeyName = "SendTo" & Trim(Str(NumericUpDown1.Value))
         ' CheckedChanged fires on both buttons whenever the selection moves, so this handler
         ' reloads TextBox7 on every switch between versions.
         If RadioButton1.Checked = True Then
-            TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName3, Nothing)
+            TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName, Nothing)
         Else
-            TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName3, Nothing)
+            TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName, Nothing)
        End If
     End Sub
     Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged
@@ -331,14 +331,14 @@ Public Class Form1
         Else
             NumericUpDown1.Maximum = 9
         End If
-        Dim KeyName3 = "SendTo" & Trim(Str(NumericUpDown1.Value))
+        Dim KeyName = "SendTo" & Trim(Str(NumericUpDown1.Value))
          If RadioButton1.Checked = True Then
             If NumericUpDown1.Value = 0 Then
-                TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName3, Nothing)
+                TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName, Nothing)
             End If
         Else
             If NumericUpDown1.Value = 0 Then
-                TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName3, Nothing)
+                TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName, Nothing)
             End If
         End If
     End Sub
