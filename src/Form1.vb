@@ -64,7 +64,6 @@ Public Class Form1
         openFileDialog1.FilterIndex = 2
         openFileDialog1.RestoreDirectory = True
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Dim fileName As String = System.IO.Path.GetFileName(openFileDialog1.FileName)
             Application = openFileDialog1.FileName
             Try
                 ' Opened only to prove the file can be read. The path is already stored, so a read
@@ -89,7 +88,6 @@ Public Class Form1
         openFileDialog1.FilterIndex = 2
         openFileDialog1.RestoreDirectory = True
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Dim fileName As String = System.IO.Path.GetFileName(openFileDialog1.FileName)
             Configuration = openFileDialog1.FileName
             Try
                 myStream = openFileDialog1.OpenFile()
@@ -116,7 +114,6 @@ Public Class Form1
         openFileDialog1.FilterIndex = 2
         openFileDialog1.RestoreDirectory = True
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Dim fileName As String = System.IO.Path.GetFileName(openFileDialog1.FileName)
             InputFileName = openFileDialog1.FileName
             Try
                 myStream = openFileDialog1.OpenFile()
@@ -138,7 +135,6 @@ Public Class Form1
         Windows.Forms.DialogResult.OK Then
             ' Cancel keeps the previous folder.
             OutputPath = FolderBrowserDialog1.SelectedPath
-            Dim sFolder As Environment.SpecialFolder = FolderBrowserDialog1.RootFolder
         End If
         TextBox4.Text = OutputPath
     End Sub
