@@ -210,7 +210,7 @@ Public Class Form1
         Dim KeyName = "SendTo" & Trim(Str(NumericUpDown1.Value))
         Dim regKeyAppRoot As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("software\editNC10", True)
         ' Confirmation is asked before the value's existence is checked.
-        Dim msgboxresults As Int32 = MessageBox.Show("delete registry entry?", "Delete Registry Entry", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
+        Dim msgboxresults As DialogResult = MessageBox.Show("delete registry entry?", "Delete Registry Entry", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         If regKeyAppRoot IsNot Nothing Then
             regKeyAppRoot.Close()
         End If
@@ -218,19 +218,19 @@ Public Class Form1
             regKeyAppRoot = My.Computer.Registry.CurrentUser.OpenSubKey("software\editNC10", True)
             If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName, Nothing) Is Nothing Then
                 MsgBox("SendTo Value does not exist.")
-                msgboxresults = 0
+                msgboxresults = System.Windows.Forms.DialogResult.None
             End If
         Else
             regKeyAppRoot = My.Computer.Registry.CurrentUser.OpenSubKey("software\editNC11", True)
             If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName, Nothing) Is Nothing Then
                 MsgBox("SendTo Value does not exist.")
-                msgboxresults = 0
+                msgboxresults = System.Windows.Forms.DialogResult.None
             End If
         End If
-        ' MessageBox.Show returns 1 for OK and 2 for Cancel, and 0 marks a missing value. The
-        ' value is deleted only after OK and only when it exists. That check also keeps
-        ' DeleteValue from running when OpenSubKey found no key and returned Nothing.
-        If msgboxresults = 1 Then
+        ' None marks a missing value. The value is deleted only after OK and only when it exists.
+        ' That check also keeps DeleteValue from running when OpenSubKey found no key and returned
+        ' Nothing.
+        If msgboxresults = System.Windows.Forms.DialogResult.OK Then
             regKeyAppRoot.DeleteValue(KeyName)
             TextBox7.Text = ""
         End If
