@@ -252,7 +252,7 @@ Public Class Form1
                         "(C)opyright 2003-2016 JalleTec LLC. All Rights Reserved" & vbCrLf,
                         "Re-Post The NC Translator", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
-   Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         Application = TextBox1.Text
         InputFileName = TextBox3.Text
         Configuration = TextBox2.Text
@@ -309,7 +309,7 @@ Public Class Form1
         " " & "/" & Configuration & " " & "/" & OutputPath & OutputFileName & " " & Arguments
         Return
     End Sub
-   Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
+    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
         Dim KeyName = "SendTo" & Trim(Str(NumericUpDown1.Value))
         ' CheckedChanged fires on both buttons whenever the selection moves, so this handler
         ' reloads TextBox7 on every switch between versions.
@@ -317,7 +317,7 @@ Public Class Form1
             TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName, Nothing)
         Else
             TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC11", KeyName, Nothing)
-       End If
+        End If
     End Sub
     Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged
         ' Runs when the designer checks editNC11 and on every switch, so the slot's maximum follows
@@ -328,7 +328,7 @@ Public Class Form1
             NumericUpDown1.Maximum = 9
         End If
         Dim KeyName = "SendTo" & Trim(Str(NumericUpDown1.Value))
-         If RadioButton1.Checked = True Then
+        If RadioButton1.Checked = True Then
             If NumericUpDown1.Value = 0 Then
                 TextBox7.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\editNC10", KeyName, Nothing)
             End If
