@@ -5,7 +5,7 @@ Public Class Form1
     Public ApplicationDrive As String
     Public Directory As String
     Public Application As String
-    Public ApplicationPath As String
+    Public PostsPath As String
     Public Configuration As String
     Public InputFileName As String
     Public OutputPath As String
@@ -256,12 +256,12 @@ Public Class Form1
         Application = TextBox1.Text
         InputFileName = TextBox3.Text
         Configuration = TextBox2.Text
-        ApplicationPath = System.IO.Path.GetDirectoryName(Application) & "\posts\"
+        PostsPath = System.IO.Path.GetDirectoryName(Application) & "\posts\"
         ' Drops the "<exe folder>\posts\" prefix so only the name relative to posts is written,
         ' e.g. "C:\app\posts\mill.cfg" becomes "mill.cfg". A file outside that folder keeps its
         ' full path.
-        If InStr(Configuration, ApplicationPath) > 0 Then
-            Configuration = Replace(Configuration, ApplicationPath, "")
+        If InStr(Configuration, PostsPath) > 0 Then
+            Configuration = Replace(Configuration, PostsPath, "")
         End If
         OutputPath = TextBox4.Text
         OutputFileName = TextBox5.Text
@@ -290,9 +290,9 @@ Public Class Form1
         Application = TextBox1.Text
         InputFileName = TextBox3.Text
         Configuration = TextBox2.Text
-        ApplicationPath = System.IO.Path.GetDirectoryName(Application) & "\posts\"
-        If InStr(Configuration, ApplicationPath) > 0 Then
-            Configuration = Replace(Configuration, ApplicationPath, "")
+        PostsPath = System.IO.Path.GetDirectoryName(Application) & "\posts\"
+        If InStr(Configuration, PostsPath) > 0 Then
+            Configuration = Replace(Configuration, PostsPath, "")
         End If
         OutputPath = TextBox4.Text
         OutputFileName = TextBox5.Text
